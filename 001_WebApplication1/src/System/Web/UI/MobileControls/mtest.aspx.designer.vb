@@ -1,0 +1,12 @@
+Option Strict On
+Option Explicit On
+
+Namespace System.Web.UI.MobileControls
+    Public Class MobilePage
+
+        '''<summary>
+        '''f1 control.
+        '''</summary>
+        Protected WithEvents f1 As Global.System.Web.UI.MobileControls.Form
+    End Class
+End Namespace
