@@ -51,12 +51,15 @@ Public Class Quiz
     Private Function TranslateQuizUniqueIdToFileName(ByVal QuizUniqueID As String) As String
         'In a real scenario, there will be a database table which will give this mapping between cat id and Xml file name
         QuestionCount = 5
-        Return "C:\inetpub\vhosts\quizhost.example\httpdocs\App_Data\QAs.xml"
+        ' The QAsFile setting holds the file's path; a relative one is taken from the application's folder.
+        Return IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, My.Settings.QAsFile)
     End Function
 
     Public Function ReadAllQuestions() As System.Collections.Generic.List(Of String) Implements IQuizEngine.ReadAllQuestions
-
-
+        ReadAllQuestions = New List(Of String)
+        For questionNumber As Integer = 1 To QuestionCount
+            ReadAllQuestions.Add(XmlHandler.GetQuestionById(questionNumber.ToString).Ques)
+        Next
     End Function
 
     ''' <summary>

@@ -43,6 +43,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("C:\inetpub\vhosts\quizhost.example\httpdocs\App_Data\QAs.xml")> _
+        Public ReadOnly Property QAsFile() As String
+            Get
+                Return CType(Me("QAsFile"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -3,6 +3,7 @@ Option Explicit On
 
 Namespace System.Web.UI.MobileControls
     Public Class MobilePage
+        Inherits Global.System.Web.UI.Page
 
         '''<summary>
         '''f1 control.
