@@ -59,6 +59,8 @@ Public Class QuizEngineTests
         Dim card As QuizCard = Engine.GetPrevQuestion(CardAt(3, 2))
         Assert.Equal(2, card.Status.CurrentQuestion)
         Assert.Equal(1, card.Status.CorrectQuestionCount)
+        card.Status.CorrectQuestionCount = 9
+        Assert.Equal(1, Engine.GetPrevQuestion(CardAt(3)).Status.CorrectQuestionCount)
     End Sub
 
     <Fact>

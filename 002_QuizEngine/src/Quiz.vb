@@ -2,8 +2,8 @@ Imports QuizBase
 Imports QuizEntities
 ''' <summary>
 ''' Serves a quiz one card at a time. Card numbers run from 1 to QuestionCount. Submitted cards are
-''' kept in CardHistory, and stepping back or forward to a number already there returns the stored
-''' card instead of reading the XML file again.
+''' kept in CardHistory, and stepping back or forward to a number already there returns a copy of
+''' the stored card instead of reading the XML file again.
 ''' </summary>
 Public Class Quiz
     Implements IQuizEngine
@@ -133,7 +133,7 @@ Public Class Quiz
             Dim tempCard As QuizCard = SearchCard(currentQuestionIterator)
             'previous can never be null
             If Not tempCard Is Nothing Then
-                Return tempCard
+                Return Me.DeepCopy(tempCard)
 
             Else
                 'this is not a good scenario
