@@ -1,9 +1,9 @@
 #!/usr/bin/env bash
 # Builds a site and serves it on 127.0.0.1:PORT through nginx and fastcgi-mono-server4.
-# Usage: ./serve.sh 003_QuizEngineWebDraftA 8080. Ctrl-C, or ending this script, stops both.
+# Usage: ./serve.sh QuizEngineWebDraftA 8080. Ctrl-C, or ending this script, stops both.
 set -e
 cd "$(dirname "$0")"
-site=$(cd "$1/src" && pwd)
+site=$(cd "$1" && pwd)
 port=${2:-8080}
 fcgi=$((port + 1000))
 dotnet build "$site" -nologo -v q

@@ -8,6 +8,6 @@ serve() {
   ./serve.sh "$1" "$2" &
   for try in $(seq 120); do curl -sf "http://127.0.0.1:$2/$3" >/dev/null && return; sleep 1; done
 }
-serve 003_QuizEngineWebDraftA 8080 StartQuiz.aspx
-serve 001_WebApplication1 8090 mtest.aspx
+serve QuizEngineWebDraftA 8080 StartQuiz.aspx
+serve WebApplication1 8090 mtest.aspx
 dotnet test tests --no-build
