@@ -71,13 +71,11 @@ Public Class Quiz
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function SearchCard(ByVal currentCardNumber As Integer) As QuizCard
-        Dim quizCard As QuizCard = New QuizCard
         ' Returns the first history card with a matching number. Numbers in the history are
         ' unique, because SubmitQuestionCardToCache never adds one that already exists.
         For Each tempCard As QuizCard In CardHistory
             If tempCard.Status.CurrentQuestion = currentCardNumber Then
-                quizCard = tempCard
-                Return quizCard
+                Return tempCard
             End If
         Next
 
@@ -158,10 +156,6 @@ Public Class Quiz
     ''' <remarks></remarks>
     Public Sub SubmitQuestionCardToCache(ByVal quizCard As QuizCard) Implements IQuizEngine.SubmitQuestionCardToCache
         If Not quizCard Is Nothing Then
-
-            Dim currentQuestionIterator As Integer
-
-            currentQuestionIterator = quizCard.Status.CurrentQuestion
 
             'check if card already exists
             If Not Me.Exists(quizCard.Status.CurrentQuestion) Then

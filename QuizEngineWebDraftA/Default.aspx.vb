@@ -49,8 +49,7 @@ Partial Public Class _Default
         If IsPostBack Then
             Return
         End If
-        Dim quizCardId As String = Request.QueryString("qid")
-        Dim quizCard As QuizCard = CardPresenter.GetFirstCard(quizCardId)
+        Dim quizCard As QuizCard = CardPresenter.GetFirstCard(Request.QueryString("qid"))
         Card = quizCard
         ShowQuestionCard(quizCard)
     End Sub
