@@ -121,9 +121,9 @@ Public Class Quiz
             ' instead of a cached one.
             If (currentQuestionIterator < 1) Then
                 'this is beginning of quiz 
-                Dim retCard1 = GetNewQuestionCard()
-                retCard1.Status.IsFirstQuestion = True
-                Return retCard1
+                Dim firstCard = GetNewQuestionCard()
+                firstCard.Status.IsFirstQuestion = True
+                Return firstCard
             End If
 
             ' Every earlier card is expected to have been submitted on the way forward. A gap in
@@ -141,9 +141,9 @@ Public Class Quiz
 
             ' With no current card there is nothing to step back to, so an empty first card is
             ' returned.
-            Dim retCard1 = GetNewQuestionCard()
-            retCard1.Status.IsFirstQuestion = True
-            Return retCard1
+            Dim firstCard = GetNewQuestionCard()
+            firstCard.Status.IsFirstQuestion = True
+            Return firstCard
         End If
     End Function
 
@@ -205,26 +205,26 @@ Public Class Quiz
             'see if it is no last question
             If currentQuestionIterator > QuestionCount Then
                 'this is end of quiz 
-                Dim retCard = DeepCopy(quizCard)
+                Dim lastCard = DeepCopy(quizCard)
                 ' With QuestionCount 5, moving on from card 5 gives 6, so the player gets a copy
                 ' of the current card flagged as last.
-                retCard.Status.IsLastQuestion = True
-                Return retCard
+                lastCard.Status.IsLastQuestion = True
+                Return lastCard
             End If
 
 
             'this will return a brand new card from XML
-            Dim retCard1 = GetNewQuestionCard()
-            retCard1.Status.CurrentQuestion = currentQuestionIterator
-            retCard1.Status.CorrectQuestionCount = Score
+            Dim newCard = GetNewQuestionCard()
+            newCard.Status.CurrentQuestion = currentQuestionIterator
+            newCard.Status.CorrectQuestionCount = Score
             If Not quizCard Is Nothing Then
-                retCard1.QuizUniqueId = quizCard.QuizUniqueId
+                newCard.QuizUniqueId = quizCard.QuizUniqueId
             End If
-            retCard1.QuestionCount = QuestionCount
+            newCard.QuestionCount = QuestionCount
             ' The question is looked up by the card number as text, so card 4 reads the question
             ' with id "4".
-            retCard1.QusestionCard = XmlHandler.GetQuestionById(currentQuestionIterator.ToString)
-            Return retCard1
+            newCard.QusestionCard = XmlHandler.GetQuestionById(currentQuestionIterator.ToString)
+            Return newCard
         End If
     End Function
 
